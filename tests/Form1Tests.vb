@@ -142,10 +142,10 @@ Public Class Form1Tests
 
 	' The printer is CUPS's PDF printer: each job becomes a PDF in ~/PDF, read back by poppler.
 	Private Function Printed(ByVal Since As Date) As String
-		Dim Folder As New DirectoryInfo(Path.Combine(Environment.GetEnvironmentVariable("HOME"), "PDF"))
+		Dim Spool As New DirectoryInfo(Path.Combine(Environment.GetEnvironmentVariable("HOME"), "PDF"))
 		For Tries As Integer = 1 To 300
-			Folder.Refresh()
-			Dim Found As FileInfo = If(Folder.Exists, Folder.GetFiles("*.pdf").FirstOrDefault(Function(f) f.LastWriteTime >= Since), Nothing)
+			Spool.Refresh()
+			Dim Found As FileInfo = If(Spool.Exists, Spool.GetFiles("*.pdf").FirstOrDefault(Function(f) f.LastWriteTime >= Since), Nothing)
 			If Found IsNot Nothing Then
 				Threading.Thread.Sleep(1000)
 				Dim Poppler As Process = Process.Start(New ProcessStartInfo("pdftotext", "-layout """ & Found.FullName & """ -") With {.UseShellExecute = False, .RedirectStandardOutput = True})
