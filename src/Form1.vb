@@ -16,6 +16,7 @@ Friend Class Form1
 		
 		Dim TempText As String
 		Dim Str1 As String
+		On Error GoTo yomikomi2
 		FileOpen(1, S1, OpenMode.Input)
 		
 		' The first line is read before the loop, so lines are joined with CrLf and no separator
@@ -28,17 +29,22 @@ Friend Class Form1
 		Text1.Text = TempText
 		
 		FileClose()
+		Exit Sub
+yomikomi2: 
 		
+		' A file that can't be read, or an empty one, leaves the page as it was and the file closed.
+		FileClose()
 	End Sub
 	
-	Public Sub Kakikomimode()
+	' Returns False when the user wanted the text kept and it was not saved.
+	Public Function Kakikomimode() As Boolean
 		
 		Dim ret As Integer
 		
 		ret = MsgBox("この ぶんしょうを とっておきますか？", MsgBoxStyle.Question Or MsgBoxStyle.YesNo, "めちゃもんたいぷ　あどばんすど")
-		If ret = MsgBoxResult.No Then Exit Sub
+		If ret = MsgBoxResult.No Then Return True
 		
-		CommonDialog1Save.ShowDialog()
+		If CommonDialog1Save.ShowDialog() = System.Windows.Forms.DialogResult.Cancel Then Exit Function
 		
 		CommonDialog1Open.FileName = CommonDialog1Save.FileName
 		
@@ -46,7 +52,7 @@ Friend Class Form1
 		
 		If Dir(CommonDialog1Open.FileName) <> "" Then
 			ret = MsgBox("まえにとっておいた おなじなまえの ふぁいるが きえてしまいますが いいですか？", MsgBoxStyle.Question Or MsgBoxStyle.YesNo, "めちゃもんたいぷ　あどばんすど")
-			If ret = MsgBoxResult.No Then Exit Sub
+			If ret = MsgBoxResult.No Then Exit Function
 		End If 
 		
 		FileOpen(1, CommonDialog1Open.FileName, OpenMode.Output)
@@ -58,11 +64,13 @@ Friend Class Form1
 		
 		' The text is cleared only after the file was written. A file error jumps past this line.
 		Text1.Text = ""
-		Exit Sub
+		Return True
 kakikomi2: 
 		
+		FileClose()
+		MsgBox("ぶんしょうを でぃすくに ほぞんできませんでした。", MsgBoxStyle.Exclamation, "めちゃもんたいぷ　あどばんすど")
 		On Error GoTo 0
-	End Sub
+	End Function
 	
 	Private Sub btnColor_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles btnColor.Click
 		Dim Index As Short = btnColor.GetIndex(eventSender)
@@ -104,6 +112,7 @@ kakikomi2:
 			Exit Sub
 bunshyo2: 
 			
+			FileClose()
 			On Error GoTo 0
 		Else
 			Kakikomimode()
@@ -210,11 +219,14 @@ bunshyo2:
 		Dim ret As Integer
 		
 		' Any answer but Yes cancels the close. Yes offers to save non-empty text, then End stops
-		' the program.
+		' the program, unless the user wanted the text kept and it was not saved.
 		ret = MsgBox("もう　おしまいですか？", MsgBoxStyle.Question Or MsgBoxStyle.YesNo, "めちゃもんたいぷ　あどばんすど")
 		If ret = MsgBoxResult.Yes Then
 			If Len(Text1.Text) > 0 Then
-				Kakikomimode()
+				If Not Kakikomimode() Then
+					eventArgs.Cancel = True
+					Exit Sub
+				End If
 			End If
 			End
 		End If

@@ -195,6 +195,14 @@ Public Class Form1Tests
 	End Sub
 
 	<Fact>
+	Public Sub Load_AnEmptyFileLeavesTheNextLoadWorking()
+		Answer("Yes", NewFile("empty.anw", ""), "Yes", NewFile("saved.anw", "first"))
+		Page.btnFile.PerformClick()
+		Page.btnFile.PerformClick()
+		Assert.Equal("first", Page.Text1.Text)
+	End Sub
+
+	<Fact>
 	Public Sub Load_CancelLeavesThePageEmpty()
 		Answer("Yes", "Cancel")
 		Page.btnFile.PerformClick()
@@ -228,6 +236,17 @@ Public Class Form1Tests
 		Page.Close()
 		Assert.True(Page.Visible)
 		Assert.False(Page.IsDisposed)
+	End Sub
+
+	<Fact>
+	Public Sub Close_YesWithASaveThatFailsSaysSoAndKeepsTheWindowAndTheText()
+		' The chosen folder does not exist, so the file can't be written.
+		Page.Text1.Text = "abc"
+		Answer("Yes", "Yes", Path.Combine(Folder, "gone", "new.anw"), "OK")
+		Page.Close()
+		Assert.Equal(0, Replies.Count)
+		Assert.False(Page.IsDisposed)
+		Assert.Equal("abc", Page.Text1.Text)
 	End Sub
 
 	<Fact>

@@ -15,7 +15,10 @@ lpadmin -d PDF
 
 dotnet build tests/MechamonType.Tests.vbproj
 
-# The runner takes no options: Form1_Load opens the file that the command line names, which
-# must be the test assembly itself. The tests turn parallel runs off themselves.
+# The runner takes no options: Form1_Load opens the file that the command line names, here the
+# test assembly itself. The tests turn parallel runs off themselves.
 runner="${NUGET_PACKAGES:-$HOME/.nuget/packages}/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe"
-xvfb-run -a -s "-screen 0 1024x768x24" mono "$runner" "$PWD/tests/bin/Debug/net48/MechamonType.Tests.dll"
+# The program's End stops the runner with exit code 0 and no summary, which must count as a failure.
+xvfb-run -a -s "-screen 0 1024x768x24" mono "$runner" "$PWD/tests/bin/Debug/net48/MechamonType.Tests.dll" \
+	| tee tests/bin/results.txt
+grep -q "=== TEST EXECUTION SUMMARY ===" tests/bin/results.txt
