@@ -214,8 +214,6 @@ bunshyo2:
 	End Sub
 	
 	Private Sub Form1_FormClosing(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
-		Dim Cancel As Boolean = eventArgs.Cancel
-		Dim UnloadMode As System.Windows.Forms.CloseReason = eventArgs.CloseReason
 		Dim ret As Integer
 		
 		' Any answer but Yes cancels the close. Yes offers to save non-empty text, then End stops
@@ -230,8 +228,7 @@ bunshyo2:
 			End If
 			End
 		End If
-		Cancel = True
-		eventArgs.Cancel = Cancel
+		eventArgs.Cancel = True
 	End Sub
 	
 	Private Sub PrintDocument1_PrintPage(ByVal sender As System.Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs) Handles PrintDocument1.PrintPage
