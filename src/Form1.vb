@@ -15,7 +15,6 @@ Friend Class Form1
 	Public Sub FileNameRead(ByRef S1 As String)
 		
 		Dim TempText As String
-		Dim Str1 As String
 		On Error GoTo yomikomi2
 		FileOpen(1, S1, OpenMode.Input)
 		
@@ -23,8 +22,7 @@ Friend Class Form1
 		' comes first.
 		TempText = LineInput(1)
 		Do While Not EOF(1)
-			Str1 = LineInput(1)
-			TempText = TempText & vbCrLf & Str1
+			TempText = TempText & vbCrLf & LineInput(1)
 		Loop 
 		Text1.Text = TempText
 		
@@ -83,7 +81,6 @@ kakikomi2:
 		
 		Dim ret As Integer
 		Dim sTemp As String
-		Dim Kigou As String
 		' An empty page means load, and a page with text means save.
 		If Len(Text1.Text) < 1 Then
 			
@@ -104,8 +101,7 @@ kakikomi2:
 			
 			sTemp = LineInput(1)
 			Do While Not EOF(1)
-				Kigou = LineInput(1)
-				sTemp = sTemp & vbCrLf & Kigou
+				sTemp = sTemp & vbCrLf & LineInput(1)
 			Loop 
 			Text1.Text = sTemp
 			FileClose()
