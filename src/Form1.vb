@@ -12,11 +12,11 @@ Friend Class Form1
 	
 	Dim JapaneseFont As String
 	
-	Public Sub FileNameRead(ByRef S1 As String)
+	Public Sub FileNameRead(ByRef FileName As String)
 		
 		Dim TempText As String
 		On Error GoTo yomikomi2
-		FileOpen(1, S1, OpenMode.Input)
+		FileOpen(1, FileName, OpenMode.Input)
 		
 		' The first line is read before the loop, so lines are joined with CrLf and no separator
 		' comes first.
@@ -172,7 +172,7 @@ bunshyo2:
 
 
 	Private Sub Form1_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
-		Dim up As String
+		Dim CommandLine As String
 		Dim f As New PrireZaDemoDotNet.PrireZaDemoForm
 
 		f.ShowInTaskbar = False
@@ -190,13 +190,13 @@ bunshyo2:
 		Text1.Left = VB6.TwipsToPixelsX(10)
 		' -1 places the window topmost, and flag 3 keeps its current size and position.
 		SetWindowPos(Me.Handle.ToInt32, -1, 0, 0, 0, 0, 3)
-		up = Command()
-		If up <> "" Then
+		CommandLine = Command()
+		If CommandLine <> "" Then
 			' A quoted path loses its first and last character, so "a b.anw" becomes a b.anw.
-			If Strings.Left(up, 1) = """" Then
-				FileNameRead(Mid(up, 2, Len(up) - 2))
+			If Strings.Left(CommandLine, 1) = """" Then
+				FileNameRead(Mid(CommandLine, 2, Len(CommandLine) - 2))
 			Else
-				FileNameRead(up)
+				FileNameRead(CommandLine)
 			End If
 		End If
 		JapaneseFont = GetSetting("PrireZa", "MechaT", "Font", "ＭＳ ゴシック")
