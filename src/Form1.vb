@@ -185,8 +185,8 @@ bunshyo2:
 		' Sizes in twips: on a 1024x768 screen at 15 twips per pixel, the width is 15360-10 twips
 		' (about 1023 px) and the height is 11520-650 twips (about 724 px). This leaves room for
 		' the button row.
-		Text1.Width = VB6.TwipsToPixelsX(VB6.PixelsToTwipsX(CDbl(Screen.PrimaryScreen.Bounds.Width)) - 10)
-		Text1.Height = VB6.TwipsToPixelsY(VB6.PixelsToTwipsY(CDbl(Screen.PrimaryScreen.Bounds.Height)) - 650)
+		Text1.Width = VB6.TwipsToPixelsX(VB6.PixelsToTwipsX(Screen.PrimaryScreen.Bounds.Width) - 10)
+		Text1.Height = VB6.TwipsToPixelsY(VB6.PixelsToTwipsY(Screen.PrimaryScreen.Bounds.Height) - 650)
 		Text1.Left = VB6.TwipsToPixelsX(10)
 		' -1 places the window topmost, and flag 3 keeps its current size and position.
 		SetWindowPos(Me.Handle.ToInt32, -1, 0, 0, 0, 0, 3)
